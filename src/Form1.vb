@@ -29,39 +29,27 @@ Partial Class Form1
 
                         ' LParam is shown in decimal as it arrives, e.g. 7050000 becomes "7050000"
                         ' in the Hz box.
-                        Dim strValue As Integer = m.LParam.ToInt32
-                        Dim StringA As String = Convert.ToString(strValue)
-                        Me.Freq.Text = StringA
+                        Me.Freq.Text = Convert.ToString(m.LParam.ToInt32)
 
                     Case WM_GETMODE
 
-                        Dim strValue As Integer = m.LParam.ToInt32
-                        Dim StringA As String = Convert.ToString(strValue)
-                        Me.Modo.Text = StringA
+                        Me.Modo.Text = Convert.ToString(m.LParam.ToInt32)
 
                     ' This closes only this form. Unlike buttonExit, it does not call ExtExit.
                     Case WM_EXIT
 
                         Me.Close()
                     Case WM_GETFILTER
-                        Dim strValue As Integer = m.LParam.ToInt32
-                        Dim StringA As String = Convert.ToString(strValue)
-                        Me.textBoxFilter.Text = StringA
+                        Me.textBoxFilter.Text = Convert.ToString(m.LParam.ToInt32)
 
                     Case WM_GETSPLIT
-                        Dim strValue As Integer = m.LParam.ToInt32
-                        Dim StringA As String = Convert.ToString(strValue)
-                        Me.textBoxSplit.Text = StringA
+                        Me.textBoxSplit.Text = Convert.ToString(m.LParam.ToInt32)
 
                     Case WM_GETSQL
-                        Dim strValue As Integer = m.LParam.ToInt32
-                        Dim StringA As String = Convert.ToString(strValue)
-                        Me.textBoxSQL.Text = StringA
+                        Me.textBoxSQL.Text = Convert.ToString(m.LParam.ToInt32)
                     Case WM_GETSIGNAL
 
-                        Dim strValue As Integer = m.LParam.ToInt32
-                        Dim StringA As String = Convert.ToString(strValue)
-                        Me.textBoxSignal.Text = StringA
+                        Me.textBoxSignal.Text = Convert.ToString(m.LParam.ToInt32)
 
                 End Select
 
@@ -91,31 +79,17 @@ Partial Class Form1
     End Sub
 
     Private Sub buttonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonRead.Click
+        Me.Freq.Text = Convert.ToString(BKTdll.ExtGetFrequency())
 
-        Dim strValue As Integer
-        strValue = BKTdll.ExtGetFrequency()
-        Dim StringA As String = Convert.ToString(strValue)
-        Me.Freq.Text = StringA
+        Me.Modo.Text = Convert.ToString(BKTdll.ExtGetMode())
 
-        strValue = BKTdll.ExtGetMode()
-        StringA = Convert.ToString(strValue)
-        Me.Modo.Text = StringA
+        Me.textBoxFilter.Text = Convert.ToString(BKTdll.ExtGetFilter())
 
-        strValue = BKTdll.ExtGetFilter()
-        StringA = Convert.ToString(strValue)
-        Me.textBoxFilter.Text = StringA
+        Me.textBoxSplit.Text = Convert.ToString(BKTdll.ExtGetSplit())
 
-        strValue = BKTdll.ExtGetSplit()
-        StringA = Convert.ToString(strValue)
-        Me.textBoxSplit.Text = StringA
+        Me.textBoxSignal.Text = Convert.ToString(BKTdll.ExtGetSignal())
 
-        strValue = BKTdll.ExtGetSignal()
-        StringA = Convert.ToString(strValue)
-        Me.textBoxSignal.Text = StringA
-
-        strValue = BKTdll.ExtGetSQL()
-        StringA = Convert.ToString(strValue)
-        Me.textBoxSQL.Text = StringA
+        Me.textBoxSQL.Text = Convert.ToString(BKTdll.ExtGetSQL())
 
 
     End Sub
