@@ -79,6 +79,7 @@ Partial Class Form1
     End Sub
 
     Private Sub buttonRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonRead.Click
+
         Me.Freq.Text = Convert.ToString(BKTdll.ExtGetFrequency())
 
         Me.Modo.Text = Convert.ToString(BKTdll.ExtGetMode())
@@ -95,22 +96,16 @@ Partial Class Form1
     End Sub
 
     Private Sub buttonWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonWrite.Click
-        Dim valor As Integer
-
         ' An empty or non-numeric box throws FormatException. Setters already called in this
         ' handler are not undone.
-        valor = Convert.ToInt32(Me.Freq.Text)
-        BKTdll.ExtSetFrequency(valor)
+        BKTdll.ExtSetFrequency(Convert.ToInt32(Me.Freq.Text))
 
         ' Mode codes match label5: 1=LSB, 2=USB, up to 20=DSB.
-        valor = Convert.ToInt32(Me.Modo.Text)
-        BKTdll.ExtSetMode(valor)
+        BKTdll.ExtSetMode(Convert.ToInt32(Me.Modo.Text))
 
-        valor = Convert.ToInt32(Me.textBoxFilter.Text)
-        BKTdll.ExtSetFilter(valor)
+        BKTdll.ExtSetFilter(Convert.ToInt32(Me.textBoxFilter.Text))
 
-        valor = Convert.ToInt32(Me.textBoxSplit.Text)
-        BKTdll.ExtSetSplit(valor)
+        BKTdll.ExtSetSplit(Convert.ToInt32(Me.textBoxSplit.Text))
 
     End Sub
 
